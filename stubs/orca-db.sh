@@ -1,0 +1,11 @@
+#!/usr/bin/env bash
+# 代役の ORCA データベースを、このマシンの PostgreSQL に用意する（ユーザー orca、パスワード orca、データベース orca）。
+set -euo pipefail
+here=$(cd "$(dirname "$0")" && pwd)
+pg_ctlcluster 15 main start >/dev/null 2>&1 || true
+until su postgres -c "pg_isready -q"; do sleep 1; done
+su postgres -c "psql -q -v ON_ERROR_STOP=1" <<'SQL'
+SELECT 'CREATE ROLE orca LOGIN PASSWORD ''orca''' WHERE NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'orca')\gexec
+SELECT 'CREATE DATABASE orca OWNER orca' WHERE NOT EXISTS (SELECT FROM pg_database WHERE datname = 'orca')\gexec
+SQL
+PGPASSWORD=orca PGOPTIONS="-c client_min_messages=warning" psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U orca -d orca -f "$here/orca.sql"
