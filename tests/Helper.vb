@@ -17,7 +17,7 @@ Module Helper
 
     End Sub
 
-    'MessageBox の本文を控えて閉じる（閉じるボタンは CancelButton、Yes/No では No）
+    'MessageBox の本文を控えて閉じる（Yes/No では No）
     Public Sub OnMessage(ByVal lstMessages As List(Of String))
         OnDialog("MessageBoxForm", Sub(f)
                      lstMessages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
