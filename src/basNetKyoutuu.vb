@@ -64,9 +64,13 @@ Module basNetKyoutuu
 
     End Function
 
-    'プログラムのiniファイルのフルパス（Get_Sys が読むファイル）
+    'プログラムのiniファイルのフルパス（Get_Sys、Put_Sys と同じ作り方）
     Public Function Get_IniFileName() As String
-        Return Get_AppPath() & "\" & Get_AppExeName2() & ".ini"
+        Dim sDfIniPath As String = Get_AppPath()
+
+        If sDfIniPath.EndsWith("\") = False Then sDfIniPath = sDfIniPath & "\"
+
+        Return sDfIniPath & Get_AppExeName2() & ".ini"
     End Function
 
     'プログラムのiniファイルの値の取得
