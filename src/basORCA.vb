@@ -40,15 +40,15 @@ Module basORCA
     End Function
 
     'ORCA接続設定の保存
-    '戻り値      0:正常終了
+    '戻り値      0:正常終了  -1:保存できない
     Public Function Put_Sys_ORCA2() As Integer
         Dim sDfIniPath As String = Get_IniFileName()
 
-        WritePrivateProfileString("ORCA", "IPAddress", strORCAIPAddress, sDfIniPath)
-        WritePrivateProfileString("ORCA", "Port", strORCAPort, sDfIniPath)
-        WritePrivateProfileString("ORCA", "DBName", strORCADBName, sDfIniPath)
-        WritePrivateProfileString("ORCA", "User", strORCAUser, sDfIniPath)
-        WritePrivateProfileString("ORCA", "Password", strORCAPass, sDfIniPath)
+        If WritePrivateProfileString("ORCA", "IPAddress", strORCAIPAddress, sDfIniPath) = 0 Then Return -1
+        If WritePrivateProfileString("ORCA", "Port", strORCAPort, sDfIniPath) = 0 Then Return -1
+        If WritePrivateProfileString("ORCA", "DBName", strORCADBName, sDfIniPath) = 0 Then Return -1
+        If WritePrivateProfileString("ORCA", "User", strORCAUser, sDfIniPath) = 0 Then Return -1
+        If WritePrivateProfileString("ORCA", "Password", strORCAPass, sDfIniPath) = 0 Then Return -1
 
         Return 0
 

@@ -43,7 +43,7 @@ Module basORCA_Room_Rate
     End Function
 
     'Sysレコードの修正
-    '戻り値      0:正常終了
+    '戻り値      0:正常終了  -1:保存できない
     Public Function Put_Sys() As Integer
         Dim RtRc As Integer
 
@@ -61,6 +61,10 @@ Module basORCA_Room_Rate
                     "Tokumei", _
                     strTokumeiMode, _
                     sDfIniPath)
+
+        If RtRc = 0 Then
+            Return -1
+        End If
 
         Return 0
 

@@ -21,7 +21,7 @@ Public Class frmMain
                 Next
 
                 '出力するCSV(ANSI)ファイル名
-                strFileName = " 室料差額集計-" & Date.Now.ToString("yyyyMMdd-hhmmss") + ".csv"
+                strFileName = " 室料差額集計-" & Date.Now.ToString("yyyyMMdd-HHmmss") + ".csv"
 
                 strSaveFileName = Save_FileName(strFileName, Get_AppPath2(), _
                                                 "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", _
@@ -43,7 +43,7 @@ Public Class frmMain
             Next
 
         Catch ex
-
+            MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -160,7 +160,7 @@ Public Class frmMain
 
         Catch ex As Exception
 
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("ORCAに接続できません。", "ORCA接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 NpgsqlConnOpen = False
             Else

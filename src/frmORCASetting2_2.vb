@@ -22,7 +22,9 @@ Public Class frmORCASetting2_2
         strORCADBName = txtDBName.Text.Trim
         strORCAUser = txtUser.Text.Trim
         strORCAPass = txtPass.Text
-        Put_Sys_ORCA2()
+        If Put_Sys_ORCA2() <> 0 Then
+            MessageBox.Show("保存できません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
 
         Me.Close()
 

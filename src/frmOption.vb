@@ -12,7 +12,9 @@ Public Class frmOption
         Else
             strTokumeiMode = "0"
         End If
-        Put_Sys()
+        If Put_Sys() <> 0 Then
+            MessageBox.Show("保存できません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
 
         Me.Close()
 
