@@ -10,7 +10,6 @@ Public Class frmMain
         Dim intj As Integer = 0
         Dim strFileName As String
         Dim strSaveFileName As String
-        Dim ex As Exception
 
         Try
 
@@ -42,7 +41,7 @@ Public Class frmMain
                 dgvData.Columns(intj).DefaultCellStyle.Format = "#,##0"
             Next
 
-        Catch ex
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
@@ -60,8 +59,6 @@ Public Class frmMain
         Dim strSql2 As String
         Dim strSql3 As String
 
-        strWWWhere = ""
-        strWWOrder = ""
         strYYYYMM1 = txtSDay1.Text.Replace("/", "")
         strYYYYMM2 = txtSDay2.Text.Replace("/", "")
 
@@ -230,9 +227,6 @@ Public Class frmMain
         Dim intRoom_Cord As Integer
         Dim intRoom_Rate As Integer
 
-        Dim intRoomRate As Integer = 0
-        Dim intKeikaDay As Integer = 0
-        Dim strTokumei As String = ""
         Dim intHiduke_Total() As Integer = New Integer(31) {}
 
         Try
