@@ -125,10 +125,6 @@ Module basNetKyoutuu
         Return Application.StartupPath
     End Function
 
-    Public Function Get_AppPath2() As String
-        Return Get_AppPath()
-    End Function
-
     '起動時の引数（空白区切りの1つの文字列）
     Public Function Get_CommandLine() As String
         Dim strArgs() As String = Environment.GetCommandLineArgs()

@@ -22,7 +22,7 @@ Public Class frmMain
                 '出力するCSV(ANSI)ファイル名
                 strFileName = " 室料差額集計-" & Date.Now.ToString("yyyyMMdd-HHmmss") + ".csv"
 
-                strSaveFileName = Save_FileName(strFileName, Get_AppPath2(), _
+                strSaveFileName = Save_FileName(strFileName, Get_AppPath(), _
                                                 "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", _
                                                 "保存ファイル名")
 
@@ -183,7 +183,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuHelpManual_Click(sender As System.Object, e As System.EventArgs) Handles mnuHelpManual.Click
-        Process.Start(Get_AppPath2() & "\manual.pdf")
+        Process.Start(Get_AppPath() & "\manual.pdf")
     End Sub
 
     Private Sub mnuHelpVerUp_Click(sender As System.Object, e As System.EventArgs) Handles mnuHelpVerUp.Click
